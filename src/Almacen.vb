@@ -1,0 +1,4 @@
+Public Class Almacen
+    Public Property IdAlmacen As String
+    Public Property IdTipoAlmacen As String
+End Class

@@ -1,0 +1,3 @@
+Public Class Archivo
+    Public Property IdArchivo As Integer
+End Class

@@ -1,0 +1,3 @@
+Public Class Camion
+    Public Property IdCamion As String
+End Class

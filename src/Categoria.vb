@@ -1,0 +1,3 @@
+Public Class Categoria
+    Public Property IdCategoria As String
+End Class

@@ -1,0 +1,3 @@
+Public Class Chofer
+    Public Property IdChofer As Integer
+End Class

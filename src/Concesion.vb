@@ -1,0 +1,3 @@
+Public Class Concesion
+    Public Property IdConcesion As Integer
+End Class

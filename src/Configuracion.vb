@@ -1,0 +1,3 @@
+Public Class Configuracion
+    Public Property IdConfiguracion As Integer
+End Class

@@ -1,0 +1,4 @@
+Public Class RutaConfiguracionDetalle
+    Public Property IdRutaConfiguracionDetalle As Integer
+    Public Property IdRutaConfiguracion As String
+End Class

@@ -1,0 +1,3 @@
+Public Class Status
+    Public Property IdStatus As String
+End Class

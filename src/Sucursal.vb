@@ -1,0 +1,5 @@
+Public Class Sucursal
+    Public Property IdSucursal As String
+    Public Property IdTipoSucursal As String
+    Public Property IdRutaConfiguracion As String
+End Class
