@@ -1,8 +1,3 @@
-Imports System.Data.Entity
-Imports System.Data.Entity.Core.Common
-Imports System.Data.SQLite
-Imports System.Data.SQLite.EF6
-
 ''' <summary>
 ''' Found by Entity Framework beside the contexts: registers SQLite, which stands in for the
 ''' warehouse database server, under both invariant names, so callers need only their connection

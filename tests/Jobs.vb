@@ -1,5 +1,3 @@
-Imports AlraTec.Almacen.ClassLibrary
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -24,6 +22,21 @@ Public Class Jobs
             add(db)
             db.SaveChanges()
         End Using
+    End Sub
+
+    ''' <summary>A property or navigation that the model leaves out is silently not saved, or stays empty.</summary>
+    <Fact>
+    Public Sub EverySetHoldsEveryPropertyOfItsClass()
+        For Each context As DbContext In {New AlraTecEntities(), New AlraTecProduccionEntities()}
+            Using context
+                Dim container = CType(context, IObjectContextAdapter).ObjectContext.MetadataWorkspace.GetItems(Of EntityContainer)(DataSpace.CSpace).Single()
+                For Each setProperty In context.GetType().GetProperties(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+                    Dim entity = container.GetEntitySetByName(setProperty.Name, False).ElementType
+                    Assert.Equal(setProperty.PropertyType.GetGenericArguments().Single().Name, entity.Name)
+                    Assert.Equal(setProperty.PropertyType.GetGenericArguments().Single().GetProperties().Select(Function(p) p.Name).Order(), entity.Members.Select(Function(m) m.Name).Order())
+                Next
+            End Using
+        Next
     End Sub
 
     <Fact>

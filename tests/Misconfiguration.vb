@@ -1,8 +1,3 @@
-Imports System.Configuration
-Imports System.Data.Entity
-Imports System.Data.Entity.Infrastructure
-Imports AlraTec.Almacen.ClassLibrary
-
 ''' <summary>Job 11: a context that is not pointed at its model metadata is refused.</summary>
 Public Class Misconfiguration
 
