@@ -17,10 +17,9 @@
     <xsl:choose>
       <xsl:when test="$part = 'ssdl'">
         <Schema Namespace="{$ns}.Store" Alias="Self" Provider="System.Data.SQLite.EF6" ProviderManifestToken="data source="
-          xmlns="http://schemas.microsoft.com/ado/2009/11/edm/ssdl"
-          xmlns:store="http://schemas.microsoft.com/ado/2007/12/edm/EntityStoreSchemaGenerator">
+          xmlns="http://schemas.microsoft.com/ado/2009/11/edm/ssdl">
           <EntityContainer Name="Store">
-            <xsl:for-each select="$sets"><EntitySet Name="{@Name}" EntityType="Self.{@Name}" store:Type="Tables"/></xsl:for-each>
+            <xsl:for-each select="$sets"><EntitySet Name="{@Name}" EntityType="Self.{@Name}"/></xsl:for-each>
           </EntityContainer>
           <xsl:for-each select="$sets">
             <xsl:variable name="t" select="key('type', substring-after(@EntityType, '.'))"/>
