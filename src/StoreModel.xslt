@@ -25,13 +25,7 @@
             <xsl:variable name="t" select="key('type', substring-after(@EntityType, '.'))"/>
             <EntityType Name="{@Name}">
               <Key><xsl:for-each select="$t/e:Key/e:PropertyRef"><PropertyRef Name="{@Name}"/></xsl:for-each></Key>
-              <xsl:for-each select="$t/e:Property | $independent[substring-after(e:End[@Multiplicity = '*']/@Type, '.') = $t/@Name]">
-                <xsl:variable name="p" select="self::e:Property | key('type', substring-after(e:End[@Multiplicity != '*']/@Type, '.'))/e:Property[@Name = ../e:Key/e:PropertyRef/@Name]"/>
-                <Property Name="{$p/@Name}" Type="{substring-before(substring-after($types, concat(' ', $p/@Type, ':')), ' ')}"
-                  Nullable="{not(self::e:Property/@Nullable = 'false')}">
-                  <xsl:if test="self::e:Property/@a:StoreGeneratedPattern"><xsl:attribute name="StoreGeneratedPattern">Identity</xsl:attribute></xsl:if>
-                </Property>
-              </xsl:for-each>
+              <xsl:apply-templates select="." mode="columns"/>
             </EntityType>
           </xsl:for-each>
         </Schema>
@@ -71,18 +65,7 @@
         <xsl:for-each select="$sets">
           <xsl:variable name="t" select="key('type', substring-after(@EntityType, '.'))"/>
           <xsl:value-of select="concat('CREATE TABLE &quot;', @Name, '&quot; (')"/>
-          <xsl:for-each select="$t/e:Property | $independent[substring-after(e:End[@Multiplicity = '*']/@Type, '.') = $t/@Name]">
-            <xsl:variable name="p" select="self::e:Property | key('type', substring-after(e:End[@Multiplicity != '*']/@Type, '.'))/e:Property[@Name = ../e:Key/e:PropertyRef/@Name]"/>
-            <xsl:if test="position() > 1">, </xsl:if>
-            <xsl:value-of select="concat('&quot;', $p/@Name, '&quot; ')"/>
-            <xsl:choose>
-              <xsl:when test="self::e:Property/@a:StoreGeneratedPattern">integer PRIMARY KEY</xsl:when>
-              <xsl:otherwise>
-                <xsl:value-of select="substring-before(substring-after($types, concat(' ', $p/@Type, ':')), ' ')"/>
-                <xsl:if test="self::e:Property/@Nullable = 'false'"> NOT NULL</xsl:if>
-              </xsl:otherwise>
-            </xsl:choose>
-          </xsl:for-each>
+          <xsl:apply-templates select="." mode="columns"/>
           <xsl:if test="not($t/e:Property/@a:StoreGeneratedPattern)">
             <xsl:text>, PRIMARY KEY (</xsl:text>
             <xsl:for-each select="$t/e:Key/e:PropertyRef">
@@ -95,5 +78,35 @@
         </xsl:for-each>
       </xsl:otherwise>
     </xsl:choose>
+  </xsl:template>
+
+  <!-- The columns of an entity set's table, as SSDL properties or as SQL: the properties of its type, then the
+       principal's key of each independent association whose dependent it is. -->
+  <xsl:template match="e:EntitySet" mode="columns">
+    <xsl:variable name="t" select="key('type', substring-after(@EntityType, '.'))"/>
+    <xsl:for-each select="$t/e:Property | /e:Schema/e:Association[not(e:ReferentialConstraint)][substring-after(e:End[@Multiplicity = '*']/@Type, '.') = $t/@Name]">
+      <xsl:variable name="p" select="self::e:Property | key('type', substring-after(e:End[@Multiplicity != '*']/@Type, '.'))/e:Property[@Name = ../e:Key/e:PropertyRef/@Name]"/>
+      <xsl:variable name="storeType" select="substring-before(substring-after($types, concat(' ', $p/@Type, ':')), ' ')"/>
+      <xsl:variable name="notNull" select="self::e:Property/@Nullable = 'false'"/>
+      <xsl:variable name="identity" select="self::e:Property/@a:StoreGeneratedPattern"/>
+      <xsl:choose>
+        <xsl:when test="$part = 'ssdl'">
+          <Property Name="{$p/@Name}" Type="{$storeType}" Nullable="{not($notNull)}" xmlns="http://schemas.microsoft.com/ado/2009/11/edm/ssdl">
+            <xsl:if test="$identity"><xsl:attribute name="StoreGeneratedPattern">Identity</xsl:attribute></xsl:if>
+          </Property>
+        </xsl:when>
+        <xsl:otherwise>
+          <xsl:if test="position() > 1">, </xsl:if>
+          <xsl:value-of select="concat('&quot;', $p/@Name, '&quot; ')"/>
+          <xsl:choose>
+            <xsl:when test="$identity">integer PRIMARY KEY</xsl:when>
+            <xsl:otherwise>
+              <xsl:value-of select="$storeType"/>
+              <xsl:if test="$notNull"> NOT NULL</xsl:if>
+            </xsl:otherwise>
+          </xsl:choose>
+        </xsl:otherwise>
+      </xsl:choose>
+    </xsl:for-each>
   </xsl:template>
 </xsl:stylesheet>
