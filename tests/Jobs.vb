@@ -7,11 +7,11 @@ Public Class Jobs
 
     ''' <summary>Each test starts on fresh SQLite files, made from the scripts that the library build ships.</summary>
     Public Sub New()
-        For Each db In {"almacen-test.db|AlraTecModel.sql", "produccion-test.db|AlraTecProduccionModel.sql"}
-            IO.File.Delete(db.Split("|"c)(0))
-            Using c As New SQLiteConnection("data source=" & db.Split("|"c)(0)), cmd = c.CreateCommand()
+        For Each db In {(File:="almacen-test.db", Script:="AlraTecModel.sql"), (File:="produccion-test.db", Script:="AlraTecProduccionModel.sql")}
+            IO.File.Delete(db.File)
+            Using c As New SQLiteConnection("data source=" & db.File), cmd = c.CreateCommand()
                 c.Open()
-                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppContext.BaseDirectory, db.Split("|"c)(1)))
+                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(AppContext.BaseDirectory, db.Script))
                 cmd.ExecuteNonQuery()
             End Using
         Next
@@ -31,9 +31,10 @@ Public Class Jobs
             Using context
                 Dim container = CType(context, IObjectContextAdapter).ObjectContext.MetadataWorkspace.GetItems(Of EntityContainer)(DataSpace.CSpace).Single()
                 For Each setProperty In context.GetType().GetProperties(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+                    Dim entityClass = setProperty.PropertyType.GetGenericArguments().Single()
                     Dim entity = container.GetEntitySetByName(setProperty.Name, False).ElementType
-                    Assert.Equal(setProperty.PropertyType.GetGenericArguments().Single().Name, entity.Name)
-                    Assert.Equal(setProperty.PropertyType.GetGenericArguments().Single().GetProperties().Select(Function(p) p.Name).Order(), entity.Members.Select(Function(m) m.Name).Order())
+                    Assert.Equal(entityClass.Name, entity.Name)
+                    Assert.Equal(entityClass.GetProperties().Select(Function(p) p.Name).Order(), entity.Members.Select(Function(m) m.Name).Order())
                 Next
             End Using
         Next
