@@ -1,6 +1,3 @@
-Imports System.Data.Entity
-Imports System.Data.Entity.Infrastructure
-
 ''' <summary>
 ''' Database-first context for the warehouse database. The model is mapped from metadata named in
 ''' the connection string, not from these classes.

@@ -1,6 +1,3 @@
-Imports System.Data.Entity
-Imports System.Data.Entity.Infrastructure
-
 ''' <summary>
 ''' Separate context for the production database, with the same constructor and model rules as
 ''' AlraTecEntities.

@@ -1,6 +1,3 @@
-Imports System
-Imports System.Collections.Generic
-
 Partial Public Class Pedido
     ''' <summary>
     ''' Collections start empty so lines and tags can be added to a new order without a null check

@@ -1,6 +1,3 @@
-Imports System
-Imports System.Collections.Generic
-
 Partial Public Class PedidoProducto
     ''' <summary>
     ''' Collections start empty so tags can be attached to a new line without a null check.

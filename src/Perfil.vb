@@ -1,5 +1,3 @@
-Imports System.ComponentModel.DataAnnotations
-Imports System.ComponentModel.DataAnnotations.Schema
 Public Class Perfil
 
     Public Property IdPerfil As Int32

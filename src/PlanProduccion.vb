@@ -1,5 +1,3 @@
-Imports System.ComponentModel.DataAnnotations
-Imports System.ComponentModel.DataAnnotations.Schema
 Public Class PlanProduccion
     Public Property IdPlanProduccion As Int32
     Public Property Fecha As Date
