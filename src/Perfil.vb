@@ -12,39 +12,39 @@ Public Class Perfil
     ''' Nullable, so each switch has a third state, Nothing, besides True and False; permission
     ''' checks must decide how an unset switch counts.
     ''' </summary>
-    Public Property EntradaPT As [Boolean]?
+    Public Property EntradaPT As Boolean?
 
-    Public Property Administrador As [Boolean]?
+    Public Property Administrador As Boolean?
 
-    Public Property Pedidos As [Boolean]?
+    Public Property Pedidos As Boolean?
 
-    Public Property PedidosArmado As [Boolean]?
+    Public Property PedidosArmado As Boolean?
 
-    Public Property TraspasoAlmacenDestino As [Boolean]?
+    Public Property TraspasoAlmacenDestino As Boolean?
 
-    Public Property MovimientosEntradaPT As [Boolean]?
+    Public Property MovimientosEntradaPT As Boolean?
 
-    Public Property MovimientosTraspasoAlmacenDestino As [Boolean]?
+    Public Property MovimientosTraspasoAlmacenDestino As Boolean?
 
-    Public Property ImpresionEtiquetas As [Boolean]?
+    Public Property ImpresionEtiquetas As Boolean?
 
-    Public Property Consultas As [Boolean]?
+    Public Property Consultas As Boolean?
 
-    Public Property Configuracion As [Boolean]?
+    Public Property Configuracion As Boolean?
 
-    Public Property Usuarios As [Boolean]?
+    Public Property Usuarios As Boolean?
 
-    Public Property VerificacionPT As [Boolean]?
+    Public Property VerificacionPT As Boolean?
 
-    Public Property TraspasoAlmacenDestinoConsulta As [Boolean]?
+    Public Property TraspasoAlmacenDestinoConsulta As Boolean?
 
-    Public Property Inventario As [Boolean]?
+    Public Property Inventario As Boolean?
 
-    Public Property Devolucion As [Boolean]?
+    Public Property Devolucion As Boolean?
 
-    Public Property DevolucionConsulta As [Boolean]?
+    Public Property DevolucionConsulta As Boolean?
 
-    Public Property Salidas As [Boolean]?
+    Public Property Salidas As Boolean?
 
 
     ''' <summary>
