@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Jobs 1 to 10: each saves through the real context, then reads back in a new one through the navigations.
+''' Each job saves through the real context, then reads back in a new one through the navigations.
 ''' </summary>
 Public Class Jobs
 

@@ -1,4 +1,4 @@
-''' <summary>Job 11: a context that is not pointed at its model metadata is refused.</summary>
+''' <summary>A context that is not pointed at its model metadata is refused.</summary>
 Public Class Misconfiguration
 
     ''' <summary>Uses the warehouse context with a config of its own instead of the test host's.</summary>
