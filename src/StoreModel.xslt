@@ -8,12 +8,12 @@
   <xsl:param name="part"/>
   <xsl:variable name="ns" select="/e:Schema/@Namespace"/>
   <xsl:variable name="types" select="' Int32:int String:nvarchar DateTime:datetime Boolean:bit Double:float '"/>
+  <xsl:variable name="independent" select="/e:Schema/e:Association[not(e:ReferentialConstraint)]"/>
   <xsl:key name="type" match="e:EntityType" use="@Name"/>
   <xsl:key name="set" match="e:EntitySet" use="substring-after(@EntityType, '.')"/>
 
   <xsl:template match="/e:Schema">
     <xsl:variable name="sets" select="e:EntityContainer/e:EntitySet"/>
-    <xsl:variable name="independent" select="e:Association[not(e:ReferentialConstraint)]"/>
     <xsl:choose>
       <xsl:when test="$part = 'ssdl'">
         <Schema Namespace="{$ns}.Store" Alias="Self" Provider="System.Data.SQLite.EF6" ProviderManifestToken="data source="
@@ -84,7 +84,7 @@
        principal's key of each independent association whose dependent it is. -->
   <xsl:template match="e:EntitySet" mode="columns">
     <xsl:variable name="t" select="key('type', substring-after(@EntityType, '.'))"/>
-    <xsl:for-each select="$t/e:Property | /e:Schema/e:Association[not(e:ReferentialConstraint)][substring-after(e:End[@Multiplicity = '*']/@Type, '.') = $t/@Name]">
+    <xsl:for-each select="$t/e:Property | $independent[substring-after(e:End[@Multiplicity = '*']/@Type, '.') = $t/@Name]">
       <xsl:variable name="p" select="self::e:Property | key('type', substring-after(e:End[@Multiplicity != '*']/@Type, '.'))/e:Property[@Name = ../e:Key/e:PropertyRef/@Name]"/>
       <xsl:variable name="storeType" select="substring-before(substring-after($types, concat(' ', $p/@Type, ':')), ' ')"/>
       <xsl:variable name="notNull" select="self::e:Property/@Nullable = 'false'"/>
